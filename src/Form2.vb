@@ -30,7 +30,7 @@ Public Class Form2
                 Else
                     MsgBox("You want X-mods from " & x.Text & " to " & y.Text & "? - Not Possible ;)")
                 End If
-            ElseIf cmod.Text <= "0" Then
+            ElseIf cmod.Text < 1 Then
                 MsgBox("Wtf, nobobdy uses C-Mods below 1?!, no seriously it could crash the program")
 
             ElseIf cmod.Text >= 2000 Then
@@ -66,8 +66,10 @@ Public Class Form2
                 ' This is the inclusive count of whole X-Mods. For 1 to 8 it is 8 + 1 - 1 = 8.
                 Dim metric6a As String = y.Text + 1 - x.Text
                 ' 18 is the number of C-Mod lines written below, from metric11 through metric18.
-                ' So 1 to 8 gives Speed=26.
+                ' So 1 to 8 gives 26; the half steps that the loop below writes are added after it,
+                ' so 1 to 8 with x1.5 gives Speed=27.
                 Dim metricsStart As String = 18 + metric6a
+                Dim halfSteps As Integer = 0
 
                 box.Text = "[ScreenOptionsMaster]" & newLine & "# Player options" & newLine & "Speed=" & metricsStart & newLine & "SpeedDefault=mod," & cmod.Text
 
@@ -78,7 +80,7 @@ Public Class Form2
                    
                 Else
                     For i As Integer = 1 To metric6a Step +1
-                        Dim [iS] As String = CStr(i)
+                        Dim [iS] As String = CStr(i + halfSteps)
                         ' z still holds the previous whole multiplier here. The half step is
                         ' therefore written just before the next whole multiplier, e.g. x1.5 right
                         ' before x2.
@@ -86,23 +88,28 @@ Public Class Form2
                             box.Text = box.Text & newLine & "Speed," & [iS] & "=mod,1.5x;name,x1.5"
                             ' The text index is converted to a number, raised by one, and stored
                             ' as text again, so the whole multiplier that follows gets the next
-                            ' index.
+                            ' index; halfSteps moves every later index up by one as well.
                             [iS] = [iS] + 1
+                            halfSteps = halfSteps + 1
                         ElseIf (tpf.Checked = True) And (z = 2) Then
                             box.Text = box.Text & newLine & "Speed," & [iS] & "=mod,2.5x;name,x2.5"
                             [iS] = [iS] + 1
+                            halfSteps = halfSteps + 1
                         ElseIf (trpf.Checked = True) And (z = 3) Then
                             box.Text = box.Text & newLine & "Speed," & [iS] & "=mod,3.5x;name,x3.5"
                             [iS] = [iS] + 1
+                            halfSteps = halfSteps + 1
                         End If
                         z = z + 1
                         box.Text = box.Text & newLine & "Speed," & [iS] & "=mod," & z & "x;name,x" & z & ""
                     Next
                 End If
+                ' The count was written before the half steps were known, so they are added to it.
+                box.Text = box.Text.Replace("Speed=" & metricsStart & newLine, "Speed=" & (metricsStart + halfSteps) & newLine)
           
-                ' The C-Mod indices continue after the whole X-Mod count. For 1 to 8 they run from
-                ' 9 to 26.
-                Dim counter As String = metric6a + 1
+                ' The C-Mod indices continue after the X-Mod lines, half steps included. For 1 to 8
+                ' with x1.5 they run from 10 to 27.
+                Dim counter As String = metric6a + 1 + halfSteps
 
                 ' The C-Mod lines go from multiplier 2.0 down to 0.3, so the values rise. For 700
                 ' they run from C350 to C2333.
@@ -163,7 +170,7 @@ Public Class Form2
                 Else
                     MsgBox("You want X-mods from " & x.Text & " to " & y.Text & "? - Not Possible ;)")
                 End If
-            ElseIf cmod.Text <= "0" Then
+            ElseIf cmod.Text < 1 Then
                 MsgBox("Wtf, nobobdy uses C-Mods below 1?!, no seriously it could crash the program")
 
             ElseIf cmod.Text >= 2000 Then

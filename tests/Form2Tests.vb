@@ -54,35 +54,35 @@ Public Class Form2Tests
             Assert.False(Click(form, "Button1"))
             Assert.Equal(Lines("[ScreenOptionsMaster]
 # Player options
-Speed=26
+Speed=27
 SpeedDefault=mod,700
 Speed,1=mod,1x;name,x1
 Speed,2=mod,1.5x;name,x1.5
 Speed,3=mod,2x;name,x2
-Speed,3=mod,3x;name,x3
-Speed,4=mod,4x;name,x4
-Speed,5=mod,5x;name,x5
-Speed,6=mod,6x;name,x6
-Speed,7=mod,7x;name,x7
-Speed,8=mod,8x;name,x8
-Speed,9=mod,C350;name,C350
-Speed,10=mod,C368;name,C368
-Speed,11=mod,C389;name,C389
-Speed,12=mod,C412;name,C412
-Speed,13=mod,C438;name,C438
-Speed,14=mod,C467;name,C467
-Speed,15=mod,C500;name,C500
-Speed,16=mod,C538;name,C538
-Speed,17=mod,C583;name,C583
-Speed,18=mod,C636;name,C636
-Speed,19=mod,C700;name,C700
-Speed,20=mod,C778;name,C778
-Speed,21=mod,C875;name,C875
-Speed,22=mod,C1000;name,C1000
-Speed,23=mod,C1167;name,C1167
-Speed,24=mod,C1400;name,C1400
-Speed,25=mod,C1750;name,C1750
-Speed,26=mod,C2333;name,C2333"), Lines(form.Controls("box").Text))
+Speed,4=mod,3x;name,x3
+Speed,5=mod,4x;name,x4
+Speed,6=mod,5x;name,x5
+Speed,7=mod,6x;name,x6
+Speed,8=mod,7x;name,x7
+Speed,9=mod,8x;name,x8
+Speed,10=mod,C350;name,C350
+Speed,11=mod,C368;name,C368
+Speed,12=mod,C389;name,C389
+Speed,13=mod,C412;name,C412
+Speed,14=mod,C438;name,C438
+Speed,15=mod,C467;name,C467
+Speed,16=mod,C500;name,C500
+Speed,17=mod,C538;name,C538
+Speed,18=mod,C583;name,C583
+Speed,19=mod,C636;name,C636
+Speed,20=mod,C700;name,C700
+Speed,21=mod,C778;name,C778
+Speed,22=mod,C875;name,C875
+Speed,23=mod,C1000;name,C1000
+Speed,24=mod,C1167;name,C1167
+Speed,25=mod,C1400;name,C1400
+Speed,26=mod,C1750;name,C1750
+Speed,27=mod,C2333;name,C2333"), Lines(form.Controls("box").Text))
         End Using
     End Sub
 
