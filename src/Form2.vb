@@ -62,7 +62,6 @@ Public Class Form2
                 Dim metric9 As String = Math.Round(cmod.Text / 1.8, 0, MidpointRounding.AwayFromZero)
                 Dim metric10 As String = Math.Round(cmod.Text / 1.9, 0, MidpointRounding.AwayFromZero)
                 Dim metric11 As String = Math.Round(cmod.Text / 2.0, 0, MidpointRounding.AwayFromZero)
-                Dim cmodmod As String = metric11
                 ' This is the inclusive count of whole X-Mods. For 1 to 8 it is 8 + 1 - 1 = 8.
                 Dim metric6a As String = y.Text + 1 - x.Text
                 ' 18 is the number of C-Mod lines written below, from metric11 through metric18.
