@@ -63,11 +63,11 @@ Public Class Form2
                 Dim metric10 As String = Math.Round(cmod.Text / 1.9, 0, MidpointRounding.AwayFromZero)
                 Dim metric11 As String = Math.Round(cmod.Text / 2.0, 0, MidpointRounding.AwayFromZero)
                 ' This is the inclusive count of whole X-Mods. For 1 to 8 it is 8 + 1 - 1 = 8.
-                Dim metric6a As String = y.Text + 1 - x.Text
+                Dim xModCount As String = y.Text + 1 - x.Text
                 ' 18 is the number of C-Mod lines written below, from metric11 through metric18.
                 ' So 1 to 8 gives 26; the half steps that the loop below writes are added after it,
                 ' so 1 to 8 with x1.5 gives Speed=27.
-                Dim metricsStart As String = 18 + metric6a
+                Dim metricsStart As String = 18 + xModCount
                 Dim halfSteps As Integer = 0
 
                 box.Text = "[ScreenOptionsMaster]" & newLine & "# Player options" & newLine & "Speed=" & metricsStart & newLine & "SpeedDefault=mod," & cmod.Text
@@ -78,7 +78,7 @@ Public Class Form2
                 ElseIf (x.Text = "") And (y.Text = "") Then
                    
                 Else
-                    For i As Integer = 1 To metric6a Step +1
+                    For i As Integer = 1 To xModCount Step +1
                         Dim [iS] As String = CStr(i + halfSteps)
                         ' z still holds the previous whole multiplier here. The half step is
                         ' therefore written just before the next whole multiplier, e.g. x1.5 right
@@ -108,7 +108,7 @@ Public Class Form2
           
                 ' The C-Mod indices continue after the X-Mod lines, half steps included. For 1 to 8
                 ' with x1.5 they run from 10 to 27.
-                Dim counter As String = metric6a + 1 + halfSteps
+                Dim counter As String = xModCount + 1 + halfSteps
 
                 ' The C-Mod lines go from multiplier 2.0 down to 0.3, so the values rise. For 700
                 ' they run from C350 to C2333.
@@ -198,7 +198,7 @@ Public Class Form2
                 Dim metric11 As String = Math.Round(cmod.Text / 2.0, 0, MidpointRounding.AwayFromZero)
                 ' This is the same inclusive count used for Metrics.ini, e.g. 8 for the range 1 to
                 ' 8.
-                Dim metric6a As String = y.Text + 1 - x.Text
+                Dim xModCount As String = y.Text + 1 - x.Text
 
                 ' The box is cleared first because the loop checks whether it is empty to decide
                 ' whether a line needs a leading newline.
@@ -206,7 +206,7 @@ Public Class Form2
 
                 ' Each language entry maps a name to itself, e.g. x3=x3. The loop writes one entry
                 ' per whole multiplier from x up to y.
-                For i As Integer = 1 To metric6a Step +1
+                For i As Integer = 1 To xModCount Step +1
                     If box.Text = "" Then
                         z = z + 1
                         box.Text = box.Text & "x" & z & "=x" & z
